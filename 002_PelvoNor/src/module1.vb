@@ -47,6 +47,23 @@ NO:     Return "no"
             Return ex.Message.Trim
         End Try
     End Function
+    Public Function GARMEZO_POST(ByVal rednaurl As String, ByVal rednadata As String) As String
+        Try
+            Dim myRequest As HttpWebRequest = WebRequest.Create(rednaurl)
+            Dim rednabytes() As Byte = System.Text.Encoding.UTF8.GetBytes(rednadata)
+            myRequest.Method = "POST"
+            myRequest.ContentType = "application/x-www-form-urlencoded"
+            Using rednastream As Stream = myRequest.GetRequestStream
+                rednastream.Write(rednabytes, 0, rednabytes.Length)
+            End Using
+            Using myResponse As HttpWebResponse = myRequest.GetResponse
+                Dim sr As IO.StreamReader = New IO.StreamReader(myResponse.GetResponseStream)
+                Return sr.ReadToEnd()
+            End Using
+        Catch ex As Exception
+            Return "Denied"
+        End Try
+    End Function
     Public Function GarmezoGOTOURL(ByVal rednaurl As String)
         On Error GoTo NONO
         Dim rednajbrowser As String = GarmezoReadThis(GetNow("navigateur.dat"))
@@ -77,6 +94,10 @@ NONO:   Return False
     Public Function Rednagetconnected()
         Dim rednaconnected As Object = GarmezoReadThis(GetNow("activemsg.dat"))
         Return rednaconnected
+    End Function
+    Public Function Rednagetconnect()
+        Dim rednaconnect As Object = GarmezoReadThis(GetNow("connect.dat"))
+        Return rednaconnect
     End Function
     Public Function GarmezoWriteThis(ByVal dataredna As String, ByVal rednaf As String)
         On Error GoTo REDNANONO
