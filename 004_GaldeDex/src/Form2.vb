@@ -21,7 +21,7 @@ Public Class Form2
             GarmezoDone(0) = Replace(GarmezoDone(0), Chr(13), "")
             Dim POST As String = plop.GARMEZO_POST("http://forum.selvazo.com/login.php", "username=" & GarmezoDone(0) & "&login=rednasubmit&password=" & GarmezoDone(1))
             plop.hbwait(1000)
-            If InStr(POST, "Connexion") = -1 Then
+            If InStr(POST, "Connexion") <> 0 Then
                 MsgBox("Erreur, votre nom d'utilisateur ou votre mot de passe est faux.", MsgBoxStyle.Information, "Selvazo Live")
                 End
             End If
