@@ -81,6 +81,7 @@ Public Class Desktop
         For Each running As Process In Started
             If Not running.HasExited Then running.Kill()
         Next
-        Run("pkill", "-f tlmsg.exe").WaitForExit()
+        Run("pkill", "-f ""tlmsg.exe|RenriNex.exe|GaldeDex.exe""").WaitForExit()
+        Threading.Thread.Sleep(1000)
     End Sub
 End Class

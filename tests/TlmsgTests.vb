@@ -41,7 +41,8 @@ Public Class TlmsgTests
     Public Sub NoNewMessageShowsNothing()
         Using desktop As New Desktop("alice=secret")
             Dim tlmsg As Process = Notifier(desktop, "secret")
-            Assert.Equal("0", Desktop.Window("SelvaZo Live 2", 75))
+            ' The message box's OK button: RenriNex's tray icon window bears the title "SelvaZo Live 2" too.
+            Assert.Equal("0", Desktop.Window("OK", 75))
             Assert.False(tlmsg.HasExited)
         End Using
     End Sub
