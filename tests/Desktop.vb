@@ -79,7 +79,10 @@ Public Class Desktop
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each running As Process In Started
-            If Not running.HasExited Then running.Kill()
+            If Not running.HasExited Then
+                running.Kill()
+                running.WaitForExit()
+            End If
         Next
         Run("pkill", "-f ""tlmsg.exe|RenriNex.exe|GaldeDex.exe""").WaitForExit()
         Threading.Thread.Sleep(1000)
