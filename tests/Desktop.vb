@@ -25,13 +25,17 @@ Public Class Desktop
         Next
     End Sub
 
-    ''' <summary>Writes a settings file where GetNow puts it under Mono: beside the exe.</summary>
+    ''' <summary>A settings file where GetNow puts it under Mono: beside the exe.</summary>
+    Private Shared Function SettingsFile(ByVal program As String, ByVal name As String) As String
+        Return Path.Combine(Bin, program & ".exe:\Program Files\SelvaZo Live 2\" & name)
+    End Function
+
     Public Shared Sub Setting(ByVal program As String, ByVal name As String, ByVal value As String)
-        File.WriteAllText(Path.Combine(Bin, program & ".exe:\Program Files\SelvaZo Live 2\" & name), value & vbCrLf)
+        File.WriteAllText(SettingsFile(program, name), value & vbCrLf)
     End Sub
 
     Public Shared Function Read(ByVal program As String, ByVal name As String) As String
-        Return File.ReadAllText(Path.Combine(Bin, program & ".exe:\Program Files\SelvaZo Live 2\" & name)).Trim()
+        Return File.ReadAllText(SettingsFile(program, name)).Trim()
     End Function
 
     Public Function Run(ByVal program As String, ByVal arguments As String) As Process
