@@ -52,8 +52,9 @@ Module Forum
             fields(entry.Key) = entry.Value
         Next
         Dim reply As Byte() = Encoding.UTF8.GetBytes(Page(target.AbsolutePath, fields))
+        ' Mono's client behind a proxy keeps the connection for the next request unless Proxy-Connection says close.
         Dim header As Byte() = Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Type: text/html; charset=utf-8" & vbCrLf &
-            "Content-Length: " & reply.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+            "Content-Length: " & reply.Length & vbCrLf & "Connection: close" & vbCrLf & "Proxy-Connection: close" & vbCrLf & vbCrLf)
         stream.Write(header, 0, header.Length)
         stream.Write(reply, 0, reply.Length)
     End Sub
