@@ -32,9 +32,9 @@ Public Class GaldeDexTests
     <Fact>
     Public Sub PostsTopicInSectionSixAndOpensIt()
         For Each image As String In New String() {"http://images.example/outil.png", "[url=http://images.example/]outil[/url]"}
-            Using desktop As New Desktop("alice=secret")
+            Using desktop As New Desktop("alice=s&c+r%et")
                 Filled(1) = image
-                Dim galdedex As Process = Poster(desktop, "secret", Filled)
+                Dim galdedex As Process = Poster(desktop, "s&c+r%et", Filled)
                 Assert.NotEqual("0", Desktop.Window("Selvazo Live", 20))
                 Desktop.Click("OK")
                 Assert.True(galdedex.WaitForExit(10000))

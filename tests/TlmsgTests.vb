@@ -44,14 +44,18 @@ Public Class TlmsgTests
             ' The message box's OK button: RenriNex's tray icon window bears the title "SelvaZo Live 2" too.
             Assert.Equal("0", Desktop.Window("OK", 75))
             Assert.False(tlmsg.HasExited)
+            ' The next poll gets the login page, which holds no session id.
+            Desktop.Setting("tlmsg", "connect.dat", "alice[|GARMEZO|]wrong")
+            Assert.Equal("0", Desktop.Window("OK", 65))
+            Assert.False(tlmsg.HasExited)
         End Using
     End Sub
 
     <Fact>
     Public Sub NewMessageShowsWindowLireOpensInboxAndDesactiverEnds()
-        Using desktop As New Desktop("alice=secret")
+        Using desktop As New Desktop("alice=s&c+r%et")
             Assert.Contains("Message envoyé", Desktop.Forum("http://forum.example/privmsg.php?mode=post&to=alice&message=Bonjour"))
-            Dim tlmsg As Process = Notifier(desktop, "secret")
+            Dim tlmsg As Process = Notifier(desktop, "s&c+r%et")
             Assert.NotEqual("0", Desktop.Window("SelvaZo Live 2", 75))
             Desktop.Click("OK")
             Desktop.Click("Lire")

@@ -32,7 +32,7 @@ check:
         i = 0
         Do
 redo:
-            URLGO = "http://forum.example/tlconnectingusers.php?psredna=" & user & "&passredna=" & pass
+            URLGO = "http://forum.example/tlconnectingusers.php?psredna=" & Uri.EscapeDataString(user) & "&passredna=" & Uri.EscapeDataString(pass)
             URLGO = Replace(URLGO, vbLf, "")
             URLGO = Replace(URLGO, vbCr, "")
             GarmezoGet = GarmezoGetCS(URLGO)
@@ -67,7 +67,7 @@ err_:
         GarmezoDone = Split(Rednagetconnect, "[|GARMEZO|]")
         user = GarmezoDone(0)
         pass = GarmezoDone(1)
-        BIB = "username=" & user & "&password=" & pass & "&login=rednasubmit"
+        BIB = "username=" & Uri.EscapeDataString(user) & "&password=" & Uri.EscapeDataString(pass) & "&login=rednasubmit"
         BIB = Replace(BIB, vbLf, "")
         BIB = Replace(BIB, vbCr, "")
         result = GARMEZO_POST("http://forum.example/login.php", BIB)
@@ -81,6 +81,7 @@ err_:
         Else
             result1 = Split(result, """>FAQ")
             result2 = Split(result1(0), "sid=")
+            If UBound(result2) < 1 Then Exit Sub
             result3 = Split(result2(1), "'")
 
         End If

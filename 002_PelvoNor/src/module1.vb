@@ -15,7 +15,8 @@ Module Module1
         Dim curr_time, future_time As Double
         curr_time = Environment.TickCount
         future_time = ms_to_wait + curr_time
-        Do While Environment.TickCount < future_time
+        ' TickCount wraps to negative after 24.8 days: the ticks are counted on from curr_time past the wrap.
+        Do While curr_time + (Environment.TickCount - curr_time + 2 ^ 32) Mod 2 ^ 32 < future_time
             Application.DoEvents()
         Loop
     End Sub
@@ -38,10 +39,11 @@ NO:     Return "no"
     Public Function GarmezoGetCS(ByVal rednaurl As String) As String
         Try
             Dim myRequest As HttpWebRequest = WebRequest.Create(rednaurl)
-            Dim myResponse As HttpWebResponse = myRequest.GetResponse
-            Dim sr As IO.StreamReader = New IO.StreamReader(myResponse.GetResponseStream)
-            Dim Response As String = sr.ReadToEnd()
-            Return Response
+            Using myResponse As HttpWebResponse = myRequest.GetResponse
+                Dim sr As IO.StreamReader = New IO.StreamReader(myResponse.GetResponseStream)
+                Dim Response As String = sr.ReadToEnd()
+                Return Response
+            End Using
         Catch ex As Exception
             ' On failure the exception message is returned in place of the page text.
             Return ex.Message.Trim
