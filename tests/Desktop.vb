@@ -25,7 +25,7 @@ Public Class Desktop
         Next
     End Sub
 
-    ''' <summary>A settings file where GetNow puts it under Mono: beside the exe.</summary>
+    ''' <summary>A settings file where GetSettingsPath puts it under Mono: beside the exe.</summary>
     Private Shared Function SettingsFile(ByVal program As String, ByVal name As String) As String
         Return Path.Combine(Bin, program & ".exe:\Program Files\SelvaZo Live 2\" & name)
     End Function

@@ -20,19 +20,18 @@ Module Module1
             Application.DoEvents()
         Loop
     End Sub
-    Public Function GetNow(ByVal Ander As String)
+    Public Function GetSettingsPath(ByVal fileName As String)
         ' The part before ":\" is the drive letter of the running executable, so settings files
         ' sit under Program Files on that same drive.
-        Dim huru() As String = Split(Application.ExecutablePath, ":\")
-        Dim huTU = huru(0) + ":\Program Files\SelvaZo Live 2\" + Ander
-        Return huTU
+        Dim pathParts() As String = Split(Application.ExecutablePath, ":\")
+        Return pathParts(0) + ":\Program Files\SelvaZo Live 2\" + fileName
     End Function
     Public Function GarmezoOTHER(ByVal rednadatafiles As String)
         On Error GoTo NO
         ' The marker goes first; the custom browser path is used only when this marker is read
         ' back.
-        GarmezoWriteThis("GarmezoOther", GetNow("navigateur.dat"))
-        GarmezoWriteThis(rednadatafiles, GetNow("navigateurperso.dat"))
+        GarmezoWriteThis("GarmezoOther", GetSettingsPath("navigateur.dat"))
+        GarmezoWriteThis(rednadatafiles, GetSettingsPath("navigateurperso.dat"))
         Return "ok"
 NO:     Return "no"
     End Function
@@ -41,8 +40,7 @@ NO:     Return "no"
             Dim myRequest As HttpWebRequest = WebRequest.Create(rednaurl)
             Using myResponse As HttpWebResponse = myRequest.GetResponse
                 Dim sr As IO.StreamReader = New IO.StreamReader(myResponse.GetResponseStream)
-                Dim Response As String = sr.ReadToEnd()
-                Return Response
+                Return sr.ReadToEnd()
             End Using
         Catch ex As Exception
             ' On failure the exception message is returned in place of the page text.
@@ -68,7 +66,7 @@ NO:     Return "no"
     End Function
     Public Function GarmezoGOTOURL(ByVal rednaurl As String)
         On Error GoTo NONO
-        Dim rednajbrowser As String = GarmezoReadThis(GetNow("navigateur.dat"))
+        Dim rednajbrowser As String = GarmezoReadThis(GetSettingsPath("navigateur.dat"))
         If rednajbrowser = "GarmezoInternetExplorerUser" Then
             System.Diagnostics.Process.Start("iexplore.exe", rednaurl)
             Return True
@@ -76,12 +74,11 @@ NO:     Return "no"
             System.Diagnostics.Process.Start("firefox.exe", rednaurl)
             Return True
         ElseIf rednajbrowser = "GarmezoOperaUser" Then
-            Dim tyt As Object = Split(Application.ExecutablePath, ":\")
-            System.Diagnostics.Process.Start(tyt(0) & ":\Program Files\Opera\Opera.exe", rednaurl)
+            Dim pathParts() As String = Split(Application.ExecutablePath, ":\")
+            System.Diagnostics.Process.Start(pathParts(0) & ":\Program Files\Opera\Opera.exe", rednaurl)
             Return True
         ElseIf rednajbrowser = "GarmezoOther" Then
-            Dim rednalastestpath As Object = GarmezoReadThis(GetNow("navigateurperso.dat"))
-            System.Diagnostics.Process.Start(rednalastestpath, rednaurl)
+            System.Diagnostics.Process.Start(GarmezoReadThis(GetSettingsPath("navigateurperso.dat")), rednaurl)
             Return True
         End If
 ' Any error, or a browser value that matches none of the above, ends here and returns False.
@@ -89,28 +86,24 @@ NONO:   Return False
     End Function
     Public Function Rednagetclicleft()
         On Error GoTo NONO
-        Dim rednaclicgauche As String = GarmezoReadThis(GetNow("clicgauche.dat"))
-        Return rednaclicgauche
+        Return GarmezoReadThis(GetSettingsPath("clicgauche.dat"))
 NONO:   Return False
     End Function
     Public Function Rednagetconnected()
-        Dim rednaconnected As Object = GarmezoReadThis(GetNow("activemsg.dat"))
-        Return rednaconnected
+        Return GarmezoReadThis(GetSettingsPath("activemsg.dat"))
     End Function
     Public Function Rednagetconnect()
-        Dim rednaconnect As Object = GarmezoReadThis(GetNow("connect.dat"))
-        Return rednaconnect
+        Return GarmezoReadThis(GetSettingsPath("connect.dat"))
     End Function
     Public Function GarmezoWriteThis(ByVal dataredna As String, ByVal rednaf As String)
         On Error GoTo REDNANONO
-        Dim Garmezo0f As String = rednaf
-        If File.Exists(Garmezo0f) Then
+        If File.Exists(rednaf) Then
             ' The old file is deleted first, so the file only ever holds the newest value.
-            Kill(Garmezo0f)
+            Kill(rednaf)
         End If
-        Using Garmezo1f As StreamWriter = File.CreateText(Garmezo0f)
-            Garmezo1f.WriteLine(dataredna)
-            Garmezo1f.Close()
+        Using writer As StreamWriter = File.CreateText(rednaf)
+            writer.WriteLine(dataredna)
+            writer.Close()
         End Using
         Return "OK"
 REDNANONO:
@@ -119,15 +112,15 @@ REDNANONO:
     Public Function GarmezoReadThis(ByVal rednaf As String) As String
         On Error GoTo redNanoNo
         Dim TextLine As String = ""
-        Dim Garmezo0o As New System.IO.StreamReader(rednaf)
+        Dim reader As New System.IO.StreamReader(rednaf)
         ' The non-Nothing start value only lets the loop begin. Lines are joined without
         ' separators, and the final Nothing adds nothing.
-        Dim Garmezo0s As String = "0"
-        While Not Garmezo0s Is Nothing
-            Garmezo0s = Garmezo0o.ReadLine()
-            TextLine = TextLine + Garmezo0s
+        Dim line As String = "0"
+        While Not line Is Nothing
+            line = reader.ReadLine()
+            TextLine = TextLine + line
         End While
-        Garmezo0o.Close()
+        reader.Close()
         Return TextLine
 redNanoNo:
         ' A missing or unreadable file gives an empty string.

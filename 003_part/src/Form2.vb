@@ -10,7 +10,7 @@ Public Class Form2
 
         ' Saved on every move, so the choice takes effect without any confirmation.
         Dim n As String = TrackBar1.Value
-        GarmezoWriteThis(n, GetNow("clicgauche.dat"))
+        GarmezoWriteThis(n, GetSettingsPath("clicgauche.dat"))
 
         Exit Sub
 err:
