@@ -1,10 +1,9 @@
-Imports GaldeDex.plop
 Public Class Form2
     Dim GarmezoDone() As String
     Dim GarmezoGet As String
     Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         WebBrowser1.Navigate("http://my-frame.picturup.fr/")
-        GarmezoDone = Split(plop.Rednagetconnect, "[|GARMEZO|]")
+        GarmezoDone = Split(Module1.Rednagetconnect, "[|GARMEZO|]")
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -19,8 +18,8 @@ Public Class Form2
             GarmezoDone(1) = Replace(GarmezoDone(1), Chr(13), "")
             GarmezoDone(0) = Replace(GarmezoDone(0), Chr(10), "")
             GarmezoDone(0) = Replace(GarmezoDone(0), Chr(13), "")
-            Dim POST As String = plop.GARMEZO_POST("http://forum.selvazo.com/login.php", "username=" & Uri.EscapeDataString(GarmezoDone(0)) & "&login=rednasubmit&password=" & Uri.EscapeDataString(GarmezoDone(1)))
-            plop.hbwait(1000)
+            Dim POST As String = Module1.GARMEZO_POST("http://forum.selvazo.com/login.php", "username=" & Uri.EscapeDataString(GarmezoDone(0)) & "&login=rednasubmit&password=" & Uri.EscapeDataString(GarmezoDone(1)))
+            Module1.hbwait(1000)
             If InStr(POST, "Connexion") <> 0 Then
                 MsgBox("Erreur, votre nom d'utilisateur ou votre mot de passe est faux.", MsgBoxStyle.Information, "Selvazo Live")
                 End
@@ -44,11 +43,11 @@ Public Class Form2
             SujetSav = Replace(SujetSav, "ç", "c")
             SujetSav = Replace(SujetSav, Chr(34), "")
             Dim LinkPost As String = "http://forum.selvazo.com/posting.php?sid=" & ElementSid3(0)
-            POST2 = plop.GARMEZO_POST(LinkPost, "mode=newtopic&f=6&post=Envoyer&subject=[FREEWARE] " & Uri.EscapeDataString(TextBox1.Text) & " &message=" & Uri.EscapeDataString(SujetSav) & "&sid=" & ElementSid3(0))
-            plop.hbwait(2000)
+            POST2 = Module1.GARMEZO_POST(LinkPost, "mode=newtopic&f=6&post=Envoyer&subject=[FREEWARE] " & Uri.EscapeDataString(TextBox1.Text) & " &message=" & Uri.EscapeDataString(SujetSav) & "&sid=" & ElementSid3(0))
+            Module1.hbwait(2000)
             If InStr(POST2, "Message enregistr") <> 0 Then
                 MsgBox("Votre Message a été envoyé avec succès en section Cryptage !", MsgBoxStyle.Information, "Selvazo Live")
-                If plop.GarmezoGOTOURL("http://forum.selvazo.com/viewforum.php?f=6&sid=" & ElementSid3(0)) = False Then
+                If Module1.GarmezoGOTOURL("http://forum.selvazo.com/viewforum.php?f=6&sid=" & ElementSid3(0)) = False Then
 
                 End If
                 End
