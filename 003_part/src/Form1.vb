@@ -16,7 +16,7 @@ Public Class Form1
     End Sub
 
     Private Sub MessagePriveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MessagePriveToolStripMenuItem.Click
-        Shell("tlmsg.exe", 2)
+        Shell("tlmsg.exe", AppWinStyle.MinimizedFocus)
     End Sub
 
     Private Sub NavigateurToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NavigateurToolStripMenuItem.Click

@@ -37,8 +37,8 @@ Public Class loader
 
         Form1.Show()
         GarmezoClipBoardChak.Enabled = True
-        Shell("tlmaj.exe", 2)
-        Shell("tlmsg.exe", 2)
+        Shell("tlmaj.exe", AppWinStyle.MinimizedFocus)
+        Shell("tlmsg.exe", AppWinStyle.MinimizedFocus)
 
 
         Exit Sub
@@ -80,9 +80,9 @@ ERR:
             End If
 
 
-            t = Replace(rednadecrypt.InGarmezo.Text, Chr(10), "")
-            t = Replace(t, Chr(13), "")
-            t = Replace(t, (Chr(13) & Chr(10)), "")
+            t = Replace(rednadecrypt.InGarmezo.Text, vbLf, "")
+            t = Replace(t, vbCr, "")
+            t = Replace(t, vbCrLf, "")
             t = Replace(t, Chr(32), "")
             t = Replace(t, "TWL2.0", "")
 
@@ -101,7 +101,7 @@ ERR:
             Next
             rednadecrypt.GarmezoBar.Visible = False
 
-            messga = Replace(deCr, "Ú", (Chr(13) & Chr(10)))
+            messga = Replace(deCr, "Ú", vbCrLf)
 
             rednadecrypt.OutGarmezo.Text = messga
             If rednadecrypt.OutGarmezo.Text = "" Then

@@ -14,10 +14,10 @@ Public Class Form2
         Else
             Button1.Enabled = False
             Button1.Text = "Loading..."
-            GarmezoDone(1) = Replace(GarmezoDone(1), Chr(10), "")
-            GarmezoDone(1) = Replace(GarmezoDone(1), Chr(13), "")
-            GarmezoDone(0) = Replace(GarmezoDone(0), Chr(10), "")
-            GarmezoDone(0) = Replace(GarmezoDone(0), Chr(13), "")
+            GarmezoDone(1) = Replace(GarmezoDone(1), vbLf, "")
+            GarmezoDone(1) = Replace(GarmezoDone(1), vbCr, "")
+            GarmezoDone(0) = Replace(GarmezoDone(0), vbLf, "")
+            GarmezoDone(0) = Replace(GarmezoDone(0), vbCr, "")
             Dim POST As String = Module1.GARMEZO_POST("http://forum.selvazo.com/login.php", "username=" & Uri.EscapeDataString(GarmezoDone(0)) & "&login=rednasubmit&password=" & Uri.EscapeDataString(GarmezoDone(1)))
             Module1.hbwait(1000)
             If InStr(POST, "Connexion") <> 0 Then
@@ -41,7 +41,7 @@ Public Class Form2
             SujetSav = Replace(SujetSav, "ü", "u")
             SujetSav = Replace(SujetSav, "ö", "o")
             SujetSav = Replace(SujetSav, "ç", "c")
-            SujetSav = Replace(SujetSav, Chr(34), "")
+            SujetSav = Replace(SujetSav, ControlChars.Quote, "")
             Dim LinkPost As String = "http://forum.selvazo.com/posting.php?sid=" & ElementSid3(0)
             POST2 = Module1.GARMEZO_POST(LinkPost, "mode=newtopic&f=6&post=Envoyer&subject=[FREEWARE] " & Uri.EscapeDataString(TextBox1.Text) & " &message=" & Uri.EscapeDataString(SujetSav) & "&sid=" & ElementSid3(0))
             Module1.hbwait(2000)
