@@ -59,18 +59,18 @@ erra:
     Private Sub GarmezoChecker_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GarmezoChecker.Tick
         On Error GoTo err_
 err_:
-        Dim BIB As String
-        BIB = ""
+        Dim loginData As String
+        loginData = ""
         If IsConnected() <> True Then
             Exit Sub
         End If
         GarmezoDone = Split(Rednagetconnect, "[|GARMEZO|]")
         user = GarmezoDone(0)
         pass = GarmezoDone(1)
-        BIB = "username=" & Uri.EscapeDataString(user) & "&password=" & Uri.EscapeDataString(pass) & "&login=rednasubmit"
-        BIB = Replace(BIB, vbLf, "")
-        BIB = Replace(BIB, vbCr, "")
-        result = GARMEZO_POST("http://forum.example/login.php", BIB)
+        loginData = "username=" & Uri.EscapeDataString(user) & "&password=" & Uri.EscapeDataString(pass) & "&login=rednasubmit"
+        loginData = Replace(loginData, vbLf, "")
+        loginData = Replace(loginData, vbCr, "")
+        result = GARMEZO_POST("http://forum.example/login.php", loginData)
 
         If result = "Denied" Then
             Exit Sub
