@@ -51,14 +51,15 @@ Public Class RenriNexTests
     Public Sub ClipboardIsDecodedOnce()
         Using desktop As New Desktop()
             Main(desktop)
+            ' The decoder shows in the tick that decodes: once it shows, its text is there.
+            Copy("TWL2.0 1426")
+            Dim decoder As String = Desktop.Window("RenriNex2: Auto Decrypteur")
             Copy("TWL2.0 zz")
             Assert.NotEqual("0", Desktop.Window("SelvaZo Live"))
             Desktop.Click("OK")
             Copy("TWL2.0 zz")
             Assert.Equal("0", Desktop.Window("SelvaZo Live", 3))
             ' Last: after the decoder's own copy, Mono's clipboard reading fails in the program.
-            Copy("TWL2.0 1426")
-            Dim decoder As String = Desktop.Window("RenriNex2: Auto Decrypteur")
             Process.Start("xdotool", "mousemove --window " & decoder & " 60 170 click 1 key ctrl+a key ctrl+c").WaitForExit()
             Threading.Thread.Sleep(1000)
             Assert.Equal("bA", Pasted())
