@@ -59,8 +59,9 @@ Public Class RenriNexTests
             Desktop.Click("OK")
             Copy("TWL2.0 zz")
             Assert.Equal("0", Desktop.Window("SelvaZo Live", 3))
-            ' Last: after the decoder's own copy, Mono's clipboard reading fails in the program.
-            Process.Start("xdotool", "mousemove --window " & decoder & " 60 170 click 1 key ctrl+a key ctrl+c").WaitForExit()
+            ' Last: after the decoder's own copy, Mono's clipboard reading fails in the program. Mono takes the
+            ' modifiers as they are when it handles a key, not when the key came: Ctrl is held until then.
+            Process.Start("xdotool", "mousemove --window " & decoder & " 60 170 click 1 sleep 0.5 keydown ctrl sleep 0.5 key a sleep 0.5 key c sleep 0.5 keyup ctrl").WaitForExit()
             Threading.Thread.Sleep(1000)
             Assert.Equal("bA", Pasted())
         End Using
